@@ -40,8 +40,8 @@ Public Class SlowStaffService
 End Class
 
 ''' <summary>
-''' How the proxy meets a service that faults or answers late, each test service hosted at the
-''' online address for its test alone.
+''' How the proxy meets a service that faults, answers late or is not there, each test service
+''' hosted at the online address for its test alone.
 ''' </summary>
 Public Class ServiceFailureTests
 
@@ -61,6 +61,8 @@ Public Class ServiceFailureTests
             Dim thrown As Exception = Assert.Throws(Of Exception)(Function() proxy.GetStaff())
             Assert.Equal(String.Join(vbCrLf, "Stock is locked", "Receipt 12 is open", "first", "second"), thrown.Message)
             Assert.Equal(42, CInt(thrown.Data("ErrorID")))
+            service.Detail = New TALMEBEXServiceException With {.Message = "Receipt 12 is open"}
+            Assert.Equal("Stock is locked" & vbCrLf & "Receipt 12 is open", Assert.Throws(Of Exception)(Function() proxy.GetStaff()).Message)
             service.Detail = New TALMEBEXServiceException With {.Message = New String("x"c, 3000), .Exceptions = {}}
             thrown = Assert.Throws(Of Exception)(Function() proxy.GetStaff())
             Assert.Equal("Stock is locked" & vbCrLf & New String("x"c, 2000 - 17), thrown.Message)
@@ -82,6 +84,12 @@ Public Class ServiceFailureTests
         Finally
             host.Close()
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub SaveWithoutAWorkItemGivesUpWhenTheServiceStaysUnreachable()
+        Dim proxy As New OperationProxyService.Services.OperationProxyService()
+        Assert.Throws(Of EndpointNotFoundException)(Function() proxy.SaveDualParticipation(New DualParticipationDatasetEntity(), Date.Today, Guid.Empty, Guid.Empty, False))
     End Sub
 
 End Class

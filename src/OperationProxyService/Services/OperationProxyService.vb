@@ -167,11 +167,13 @@ Public Class OperationProxyService
         ' Without Detail, only the fault's own message and inner exception are kept.
         If ex.Detail IsNot Nothing Then
             ' The fault message comes first, then the detail message, then each entry of
-            ' Detail.Exceptions on its own line, all joined with CrLf.
+            ' Detail.Exceptions, when the service sent any, on its own line, all joined with CrLf.
             Dim Message As String = ex.Message & ControlChars.CrLf & ex.Detail.Message
-            For Each es In ex.Detail.Exceptions
-                Message &= ControlChars.CrLf & es
-            Next
+            If ex.Detail.Exceptions IsNot Nothing Then
+                For Each es In ex.Detail.Exceptions
+                    Message &= ControlChars.CrLf & es
+                Next
+            End If
             ' The message is capped at 2000 characters. For example, a 150-character fault message
             ' plus a 1900-character detail message gives 2052 characters with the CrLf between
             ' them, and the last 52 are dropped, possibly in the middle of a line.
@@ -380,6 +382,10 @@ Public Class OperationProxyService
                     CloseApplication()
                 End If
             End If
+        Finally
+            ' Each attempt releases its own client however it ended. Abort, unlike Close, does
+            ' not throw on a faulted channel, and does nothing to one already aborted or closed.
+            serviceClient.Abort()
         End Try
         Return returnData
     End Function
@@ -441,6 +447,8 @@ Public Class OperationProxyService
                     CloseApplication()
                 End If
             End If
+        Finally
+            serviceClient.Abort()
         End Try
         Return returnData
     End Function
@@ -500,6 +508,8 @@ Public Class OperationProxyService
                     CloseApplication()
                 End If
             End If
+        Finally
+            serviceClient.Abort()
         End Try
         Return returnData
     End Function
@@ -561,6 +571,8 @@ Public Class OperationProxyService
                     CloseApplication()
                 End If
             End If
+        Finally
+            serviceClient.Abort()
         End Try
         Return returnData
     End Function
@@ -621,6 +633,8 @@ Public Class OperationProxyService
                     CloseApplication()
                 End If
             End If
+        Finally
+            serviceClient.Abort()
         End Try
         Return returnData
     End Function
@@ -680,6 +694,8 @@ Public Class OperationProxyService
                     CloseApplication()
                 End If
             End If
+        Finally
+            serviceClient.Abort()
         End Try
         Return returnData
     End Function
@@ -740,6 +756,8 @@ Public Class OperationProxyService
                     CloseApplication()
                 End If
             End If
+        Finally
+            serviceClient.Abort()
         End Try
         Return returnData
     End Function
@@ -800,6 +818,8 @@ Public Class OperationProxyService
                     CloseApplication()
                 End If
             End If
+        Finally
+            serviceClient.Abort()
         End Try
         Return returnData
     End Function
@@ -859,6 +879,8 @@ Public Class OperationProxyService
                     CloseApplication()
                 End If
             End If
+        Finally
+            serviceClient.Abort()
         End Try
         Return returnData
     End Function
@@ -918,6 +940,8 @@ Public Class OperationProxyService
                     CloseApplication()
                 End If
             End If
+        Finally
+            serviceClient.Abort()
         End Try
         Return returnData
     End Function
@@ -977,6 +1001,8 @@ Public Class OperationProxyService
                     CloseApplication()
                 End If
             End If
+        Finally
+            serviceClient.Abort()
         End Try
         Return returnData
     End Function
@@ -1036,6 +1062,8 @@ Public Class OperationProxyService
                     CloseApplication()
                 End If
             End If
+        Finally
+            serviceClient.Abort()
         End Try
         Return returnData
     End Function
@@ -1095,6 +1123,8 @@ Public Class OperationProxyService
                     CloseApplication()
                 End If
             End If
+        Finally
+            serviceClient.Abort()
         End Try
         Return returnData
     End Function
@@ -1154,12 +1184,15 @@ Public Class OperationProxyService
                     CloseApplication()
                 End If
             End If
+        Finally
+            serviceClient.Abort()
         End Try
         Return returnData
     End Function
 
     ''' <summary>
-    ''' The only Get method that closes its client after a successful call.
+    ''' The only Get method that closes its client after a successful call; the others only abort
+    ''' it when the call ends.
     ''' </summary>
     Public Function GetStateEBTInventory() As BusinessObjects.StateEBTInventoryDatasetEntity Implements IOperationProxyService.GetStateEBTInventory
         Dim returnData As New BusinessObjects.StateEBTInventoryDatasetEntity
@@ -1216,6 +1249,8 @@ Public Class OperationProxyService
                     CloseApplication()
                 End If
             End If
+        Finally
+            serviceClient.Abort()
         End Try
         Return returnData
     End Function
@@ -1275,6 +1310,8 @@ Public Class OperationProxyService
                     CloseApplication()
                 End If
             End If
+        Finally
+            serviceClient.Abort()
         End Try
         Return returnData
     End Function
@@ -1334,6 +1371,8 @@ Public Class OperationProxyService
                     CloseApplication()
                 End If
             End If
+        Finally
+            serviceClient.Abort()
         End Try
         Return returnData
     End Function
@@ -1387,7 +1426,9 @@ Public Class OperationProxyService
                 End If
             End If
         Catch fe As FaultException(Of TALMEBEX.Services.Base.BusinessObjects.TALMEBEXServiceException)
-            If fe.Message.Equals("Session does not exist", StringComparison.CurrentCultureIgnoreCase) Then
+            ' Without a workitem there is no login to run, so an expired session is rethrown like
+            ' any other fault.
+            If fe.Message.Equals("Session does not exist", StringComparison.CurrentCultureIgnoreCase) AndAlso _workitem IsNot Nothing Then
                 _workitem.RootWorkItem.Items.Add(True, "SetForLoginAgain")
                 _workitem.Services.Get(Of Microsoft.Practices.CompositeUI.Services.IAuthenticationService)(True).Authenticate()
                 ' After the new login, the entity takes the new session id. If Authenticate left
@@ -1403,17 +1444,26 @@ Public Class OperationProxyService
         Catch fe As FaultException
             ReThrowException(fe)
         Catch ex As Exception
-            ' Without a workitem, a communication failure repeats immediately with no pause or
-            ' count. The five saves that mark offline data use a one-minute, counted schedule
-            ' instead.
+            ' Without a workitem, a communication failure repeats at once, and the failure that
+            ' takes the shared counter past 10 is rethrown to the caller. The five saves that mark
+            ' offline data also wait one minute before each repeat.
             Dim action As MsgBoxResult = ReThrowException(ex)
             If Not action.Equals(Nothing) Then
                 If action.Equals(MsgBoxResult.Retry) Then
+                    If _workitem Is Nothing Then
+                        _timesTried += 1
+                        If _timesTried > 10 Then
+                            _timesTried = 0
+                            Throw
+                        End If
+                    End If
                     returnData = SaveDualParticipation(entity, matchDate, LocalAgency, Clinic, ResolvedIn)
                 Else
                     CloseApplication()
                 End If
             End If
+        Finally
+            serviceClient.Abort()
         End Try
         Return returnData
     End Function
@@ -1460,7 +1510,7 @@ Public Class OperationProxyService
                 End If
             End If
         Catch fe As FaultException(Of TALMEBEX.Services.Base.BusinessObjects.TALMEBEXServiceException)
-            If fe.Message.Equals("Session does not exist", StringComparison.CurrentCultureIgnoreCase) Then
+            If fe.Message.Equals("Session does not exist", StringComparison.CurrentCultureIgnoreCase) AndAlso _workitem IsNot Nothing Then
                 _workitem.RootWorkItem.Items.Add(True, "SetForLoginAgain")
                 _workitem.Services.Get(Of Microsoft.Practices.CompositeUI.Services.IAuthenticationService)(True).Authenticate()
                 Dim sessionId As Guid
@@ -1476,11 +1526,20 @@ Public Class OperationProxyService
             Dim action As MsgBoxResult = ReThrowException(ex)
             If Not action.Equals(Nothing) Then
                 If action.Equals(MsgBoxResult.Retry) Then
+                    If _workitem Is Nothing Then
+                        _timesTried += 1
+                        If _timesTried > 10 Then
+                            _timesTried = 0
+                            Throw
+                        End If
+                    End If
                     returnData = SaveEBTLocalCardDay(entity)
                 Else
                     CloseApplication()
                 End If
             End If
+        Finally
+            serviceClient.Abort()
         End Try
         Return returnData
     End Function
@@ -1526,7 +1585,7 @@ Public Class OperationProxyService
                 End If
             End If
         Catch fe As FaultException(Of TALMEBEX.Services.Base.BusinessObjects.TALMEBEXServiceException)
-            If fe.Message.Equals("Session does not exist", StringComparison.CurrentCultureIgnoreCase) Then
+            If fe.Message.Equals("Session does not exist", StringComparison.CurrentCultureIgnoreCase) AndAlso _workitem IsNot Nothing Then
                 _workitem.RootWorkItem.Items.Add(True, "SetForLoginAgain")
                 _workitem.Services.Get(Of Microsoft.Practices.CompositeUI.Services.IAuthenticationService)(True).Authenticate()
                 Dim sessionId As Guid
@@ -1542,11 +1601,20 @@ Public Class OperationProxyService
             Dim action As MsgBoxResult = ReThrowException(ex)
             If Not action.Equals(Nothing) Then
                 If action.Equals(MsgBoxResult.Retry) Then
+                    If _workitem Is Nothing Then
+                        _timesTried += 1
+                        If _timesTried > 10 Then
+                            _timesTried = 0
+                            Throw
+                        End If
+                    End If
                     returnData = SaveEBTLocalCardDay(entity, dt)
                 Else
                     CloseApplication()
                 End If
             End If
+        Finally
+            serviceClient.Abort()
         End Try
         Return returnData
     End Function
@@ -1592,7 +1660,7 @@ Public Class OperationProxyService
                 End If
             End If
         Catch fe As FaultException(Of TALMEBEX.Services.Base.BusinessObjects.TALMEBEXServiceException)
-            If fe.Message.Equals("Session does not exist", StringComparison.CurrentCultureIgnoreCase) Then
+            If fe.Message.Equals("Session does not exist", StringComparison.CurrentCultureIgnoreCase) AndAlso _workitem IsNot Nothing Then
                 _workitem.RootWorkItem.Items.Add(True, "SetForLoginAgain")
                 _workitem.Services.Get(Of Microsoft.Practices.CompositeUI.Services.IAuthenticationService)(True).Authenticate()
                 Dim sessionId As Guid
@@ -1608,11 +1676,20 @@ Public Class OperationProxyService
             Dim action As MsgBoxResult = ReThrowException(ex)
             If Not action.Equals(Nothing) Then
                 If action.Equals(MsgBoxResult.Retry) Then
+                    If _workitem Is Nothing Then
+                        _timesTried += 1
+                        If _timesTried > 10 Then
+                            _timesTried = 0
+                            Throw
+                        End If
+                    End If
                     returnData = SaveEBTStockLocalOutsideCard(entity)
                 Else
                     CloseApplication()
                 End If
             End If
+        Finally
+            serviceClient.Abort()
         End Try
         Return returnData
     End Function
@@ -1658,7 +1735,7 @@ Public Class OperationProxyService
                 End If
             End If
         Catch fe As FaultException(Of TALMEBEX.Services.Base.BusinessObjects.TALMEBEXServiceException)
-            If fe.Message.Equals("Session does not exist", StringComparison.CurrentCultureIgnoreCase) Then
+            If fe.Message.Equals("Session does not exist", StringComparison.CurrentCultureIgnoreCase) AndAlso _workitem IsNot Nothing Then
                 _workitem.RootWorkItem.Items.Add(True, "SetForLoginAgain")
                 _workitem.Services.Get(Of Microsoft.Practices.CompositeUI.Services.IAuthenticationService)(True).Authenticate()
                 Dim sessionId As Guid
@@ -1674,11 +1751,20 @@ Public Class OperationProxyService
             Dim action As MsgBoxResult = ReThrowException(ex)
             If Not action.Equals(Nothing) Then
                 If action.Equals(MsgBoxResult.Retry) Then
+                    If _workitem Is Nothing Then
+                        _timesTried += 1
+                        If _timesTried > 10 Then
+                            _timesTried = 0
+                            Throw
+                        End If
+                    End If
                     returnData = SaveLAClinicEBTStock(entity)
                 Else
                     CloseApplication()
                 End If
             End If
+        Finally
+            serviceClient.Abort()
         End Try
         Return returnData
     End Function
@@ -1724,7 +1810,7 @@ Public Class OperationProxyService
                 End If
             End If
         Catch fe As FaultException(Of TALMEBEX.Services.Base.BusinessObjects.TALMEBEXServiceException)
-            If fe.Message.Equals("Session does not exist", StringComparison.CurrentCultureIgnoreCase) Then
+            If fe.Message.Equals("Session does not exist", StringComparison.CurrentCultureIgnoreCase) AndAlso _workitem IsNot Nothing Then
                 _workitem.RootWorkItem.Items.Add(True, "SetForLoginAgain")
                 _workitem.Services.Get(Of Microsoft.Practices.CompositeUI.Services.IAuthenticationService)(True).Authenticate()
                 Dim sessionId As Guid
@@ -1740,11 +1826,20 @@ Public Class OperationProxyService
             Dim action As MsgBoxResult = ReThrowException(ex)
             If Not action.Equals(Nothing) Then
                 If action.Equals(MsgBoxResult.Retry) Then
+                    If _workitem Is Nothing Then
+                        _timesTried += 1
+                        If _timesTried > 10 Then
+                            _timesTried = 0
+                            Throw
+                        End If
+                    End If
                     returnData = SaveLAClinicFIStock(entity)
                 Else
                     CloseApplication()
                 End If
             End If
+        Finally
+            serviceClient.Abort()
         End Try
         Return returnData
     End Function
@@ -1799,7 +1894,7 @@ Public Class OperationProxyService
                 End If
             End If
         Catch fe As FaultException(Of TALMEBEX.Services.Base.BusinessObjects.TALMEBEXServiceException)
-            If fe.Message.Equals("Session does not exist", StringComparison.CurrentCultureIgnoreCase) Then
+            If fe.Message.Equals("Session does not exist", StringComparison.CurrentCultureIgnoreCase) AndAlso _workitem IsNot Nothing Then
                 _workitem.RootWorkItem.Items.Add(True, "SetForLoginAgain")
                 _workitem.Services.Get(Of Microsoft.Practices.CompositeUI.Services.IAuthenticationService)(True).Authenticate()
                 Dim sessionId As Guid
@@ -1843,6 +1938,8 @@ Public Class OperationProxyService
                     End If
                 End If
             End If
+        Finally
+            serviceClient.Abort()
         End Try
         Return returnData
     End Function
@@ -1893,7 +1990,7 @@ Public Class OperationProxyService
                 End If
             End If
         Catch fe As FaultException(Of TALMEBEX.Services.Base.BusinessObjects.TALMEBEXServiceException)
-            If fe.Message.Equals("Session does not exist", StringComparison.CurrentCultureIgnoreCase) Then
+            If fe.Message.Equals("Session does not exist", StringComparison.CurrentCultureIgnoreCase) AndAlso _workitem IsNot Nothing Then
                 _workitem.RootWorkItem.Items.Add(True, "SetForLoginAgain")
                 _workitem.Services.Get(Of Microsoft.Practices.CompositeUI.Services.IAuthenticationService)(True).Authenticate()
                 Dim sessionId As Guid
@@ -1928,6 +2025,8 @@ Public Class OperationProxyService
                     End If
                 End If
             End If
+        Finally
+            serviceClient.Abort()
         End Try
         Return returnData
     End Function
@@ -1978,7 +2077,7 @@ Public Class OperationProxyService
                 End If
             End If
         Catch fe As FaultException(Of TALMEBEX.Services.Base.BusinessObjects.TALMEBEXServiceException)
-            If fe.Message.Equals("Session does not exist", StringComparison.CurrentCultureIgnoreCase) Then
+            If fe.Message.Equals("Session does not exist", StringComparison.CurrentCultureIgnoreCase) AndAlso _workitem IsNot Nothing Then
                 _workitem.RootWorkItem.Items.Add(True, "SetForLoginAgain")
                 _workitem.Services.Get(Of Microsoft.Practices.CompositeUI.Services.IAuthenticationService)(True).Authenticate()
                 Dim sessionId As Guid
@@ -2013,6 +2112,8 @@ Public Class OperationProxyService
                     End If
                 End If
             End If
+        Finally
+            serviceClient.Abort()
         End Try
         Return returnData
     End Function
@@ -2063,7 +2164,7 @@ Public Class OperationProxyService
                 End If
             End If
         Catch fe As FaultException(Of TALMEBEX.Services.Base.BusinessObjects.TALMEBEXServiceException)
-            If fe.Message.Equals("Session does not exist", StringComparison.CurrentCultureIgnoreCase) Then
+            If fe.Message.Equals("Session does not exist", StringComparison.CurrentCultureIgnoreCase) AndAlso _workitem IsNot Nothing Then
                 _workitem.RootWorkItem.Items.Add(True, "SetForLoginAgain")
                 _workitem.Services.Get(Of Microsoft.Practices.CompositeUI.Services.IAuthenticationService)(True).Authenticate()
                 Dim sessionId As Guid
@@ -2098,12 +2199,14 @@ Public Class OperationProxyService
                     End If
                 End If
             End If
+        Finally
+            serviceClient.Abort()
         End Try
         Return returnData
     End Function
     ''' <summary>
     ''' Saves state EBT inventory. It does not mark offline data, and without a workitem a
-    ''' communication failure repeats at once.
+    ''' communication failure repeats at once, up to the shared limit.
     ''' </summary>
     Public Function SaveStateEBTInventory(ByVal entity As BusinessObjects.StateEBTInventoryDatasetEntity) As BusinessObjects.StateEBTInventoryDatasetEntity Implements IOperationProxyService.SaveStateEBTInventory
         Dim returnData As New BusinessObjects.StateEBTInventoryDatasetEntity
@@ -2143,7 +2246,7 @@ Public Class OperationProxyService
                 End If
             End If
         Catch fe As FaultException(Of TALMEBEX.Services.Base.BusinessObjects.TALMEBEXServiceException)
-            If fe.Message.Equals("Session does not exist", StringComparison.CurrentCultureIgnoreCase) Then
+            If fe.Message.Equals("Session does not exist", StringComparison.CurrentCultureIgnoreCase) AndAlso _workitem IsNot Nothing Then
                 _workitem.RootWorkItem.Items.Add(True, "SetForLoginAgain")
                 _workitem.Services.Get(Of Microsoft.Practices.CompositeUI.Services.IAuthenticationService)(True).Authenticate()
                 Dim sessionId As Guid
@@ -2159,11 +2262,20 @@ Public Class OperationProxyService
             Dim action As MsgBoxResult = ReThrowException(ex)
             If Not action.Equals(Nothing) Then
                 If action.Equals(MsgBoxResult.Retry) Then
+                    If _workitem Is Nothing Then
+                        _timesTried += 1
+                        If _timesTried > 10 Then
+                            _timesTried = 0
+                            Throw
+                        End If
+                    End If
                     returnData = SaveStateEBTInventory(entity)
                 Else
                     CloseApplication()
                 End If
             End If
+        Finally
+            serviceClient.Abort()
         End Try
         Return returnData
     End Function
@@ -2209,7 +2321,7 @@ Public Class OperationProxyService
                 End If
             End If
         Catch fe As FaultException(Of TALMEBEX.Services.Base.BusinessObjects.TALMEBEXServiceException)
-            If fe.Message.Equals("Session does not exist", StringComparison.CurrentCultureIgnoreCase) Then
+            If fe.Message.Equals("Session does not exist", StringComparison.CurrentCultureIgnoreCase) AndAlso _workitem IsNot Nothing Then
                 _workitem.RootWorkItem.Items.Add(True, "SetForLoginAgain")
                 _workitem.Services.Get(Of Microsoft.Practices.CompositeUI.Services.IAuthenticationService)(True).Authenticate()
                 ' Unlike the other saves, the entity's SessionID is left unchanged here. The
@@ -2228,11 +2340,20 @@ Public Class OperationProxyService
             Dim action As MsgBoxResult = ReThrowException(ex)
             If Not action.Equals(Nothing) Then
                 If action.Equals(MsgBoxResult.Retry) Then
+                    If _workitem Is Nothing Then
+                        _timesTried += 1
+                        If _timesTried > 10 Then
+                            _timesTried = 0
+                            Throw
+                        End If
+                    End If
                     returnData = SaveStateFI(entity)
                 Else
                     CloseApplication()
                 End If
             End If
+        Finally
+            serviceClient.Abort()
         End Try
         Return returnData
     End Function
@@ -2283,7 +2404,7 @@ Public Class OperationProxyService
                 End If
             End If
         Catch fe As FaultException(Of TALMEBEX.Services.Base.BusinessObjects.TALMEBEXServiceException)
-            If fe.Message.Equals("Session does not exist", StringComparison.CurrentCultureIgnoreCase) Then
+            If fe.Message.Equals("Session does not exist", StringComparison.CurrentCultureIgnoreCase) AndAlso _workitem IsNot Nothing Then
                 _workitem.RootWorkItem.Items.Add(True, "SetForLoginAgain")
                 _workitem.Services.Get(Of Microsoft.Practices.CompositeUI.Services.IAuthenticationService)(True).Authenticate()
                 Dim sessionId As Guid
@@ -2318,6 +2439,8 @@ Public Class OperationProxyService
                     End If
                 End If
             End If
+        Finally
+            serviceClient.Abort()
         End Try
         Return returnData
     End Function
