@@ -170,8 +170,8 @@ Public Class OperationProxyService
             ' Detail.Exceptions, when the service sent any, on its own line, all joined with CrLf.
             Dim Message As String = ex.Message & ControlChars.CrLf & ex.Detail.Message
             If ex.Detail.Exceptions IsNot Nothing Then
-                For Each es In ex.Detail.Exceptions
-                    Message &= ControlChars.CrLf & es
+                For Each exceptionMessage In ex.Detail.Exceptions
+                    Message &= ControlChars.CrLf & exceptionMessage
                 Next
             End If
             ' The message is capped at 2000 characters. For example, a 150-character fault message
@@ -284,12 +284,12 @@ Public Class OperationProxyService
             ' client-side item is sent. An empty list sends an empty array. Each retry rebuilds
             ' the array from the same list.
             For Each item As BusinessEntities.cAlertsParameters In alertsParameters
-                Dim j = New AlertsParameters
-                j.UserId = item.UserId
-                j.LAID = item.LAID
-                j.ClinicID = item.ClinicID
-                j.AlertId = item.AlertId
-                alertsParam.Add(j)
+                Dim parameter = New AlertsParameters
+                parameter.UserId = item.UserId
+                parameter.LAID = item.LAID
+                parameter.ClinicID = item.ClinicID
+                parameter.AlertId = item.AlertId
+                alertsParam.Add(parameter)
             Next
             Dim sessionId As Guid
             ' Without a "SessionID" item, the call goes out with an unset Guid. This line reads
