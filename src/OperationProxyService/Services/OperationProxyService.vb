@@ -2327,9 +2327,6 @@ Public Class OperationProxyService
                 ' Unlike the other saves, the entity's SessionID is left unchanged here. The
                 ' recursive call replaces it at its start, because the workitem then holds a
                 ' "SessionID".
-                If _workitem.Items.Contains("SessionID") Then
-                    Dim sessionId As Guid = CType(_workitem.Items.Get("SessionID"), Guid)
-                End If
                 returnData = SaveStateFI(entity)
             Else
                 ReThrowException(fe)
